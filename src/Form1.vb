@@ -52,6 +52,8 @@ Public Class Form1
                 ' Window messages keep being processed while the command runs.
                 Application.DoEvents()
             Loop Until oProcess.HasExited
+            ' Waits for the output still being read after cmd has exited.
+            oProcess.WaitForExit()
 
         End Using
 
@@ -116,7 +118,7 @@ Public Class Form1
 
     Private Sub btnEditRouterList_Click(sender As Object, e As EventArgs) Handles btnEditRouterList.Click
         Dim LocationOfRouterFile = Application.StartupPath()
-        LocationOfRouterFile += "\Routers.txt"
+        LocationOfRouterFile = System.IO.Path.Combine(LocationOfRouterFile, "Routers.txt")
         Process.Start("notepad.exe", LocationOfRouterFile)
         ' Routers.txt is read only at Form1_Load.
         MsgBox("You must restart this program to load ")

@@ -6,7 +6,8 @@ Public Class Form1Tests
 
     ' Inside the test host Form1 reads Routers.txt from the host's StartupPath.
     Private ReadOnly RouterFile As String = Path.Combine(Application.StartupPath, "Routers.txt")
-    Private ReadOnly RouteTable As String = Path.GetTempFileName()
+    Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly RouteTable As String = Path.Combine(Folder, "route-table.txt")
     Private ReadOnly Form As New Form1()
 
     Public Sub New()
@@ -17,12 +18,21 @@ Public Class Form1Tests
     Public Sub Dispose() Implements IDisposable.Dispose
         Form.Dispose()
         File.Delete(RouterFile)
-        File.Delete(RouteTable)
+        Directory.Delete(Folder, True)
     End Sub
 
-    ' Shows Form1 and clicks the named button, closing the message box that either opens; returns its text.
-    Private Function Run(routers As String, Optional button As String = Nothing) As String
+    ' Shows Form1 over the given router list (none when Nothing); returns the text of the message box it opens.
+    Private Function Show(routers As String) As String
         If routers Is Nothing Then File.Delete(RouterFile) Else File.WriteAllText(RouterFile, routers)
+        Return Answer(AddressOf Form.Show)
+    End Function
+
+    Private Function Click(button As String) As String
+        Return Answer(AddressOf CType(Form.Controls(button), Button).PerformClick)
+    End Function
+
+    ' Runs the action, closing the message box that it opens; returns that box's text.
+    Private Function Answer(action As Action) As String
         Dim message As String = Nothing
         Dim closer As New Timer() With {.Interval = 200}
         AddHandler closer.Tick, Sub()
@@ -35,8 +45,7 @@ Public Class Form1Tests
                                     Next
                                 End Sub
         closer.Start()
-        Form.Show()
-        If button IsNot Nothing Then CType(Form.Controls(button), Button).PerformClick()
+        action()
         closer.Dispose()
         Return message
     End Function
@@ -47,7 +56,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub StartListsTheGoodRoutersAndTheVersion()
-        Assert.Null(Run("198.51.100.1;Router B" & vbCrLf & "no separator" & vbCrLf & "192.0.2.1;Router A" & vbCrLf & "192.0.2.1;Repeated" & vbCrLf))
+        Assert.Null(Show("198.51.100.1;Router B" & vbCrLf & "no separator" & vbCrLf & "192.0.2.1;Router A" & vbCrLf & "192.0.2.1;Repeated" & vbCrLf))
         Assert.Equal({"192.0.2.1 Router A", "198.51.100.1 Router B"}, CType(Form.Controls("ComboBox1"), ComboBox).Items.Cast(Of String)())
         Dim version = FileVersionInfo.GetVersionInfo(GetType(Form1).Assembly.Location).FileVersion
         Assert.Equal("Current File Version " & version, Form.Controls("lblVersion").Text)
@@ -55,7 +64,59 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub StartWithoutRouterListWarnsAndListsNothing()
-        Assert.StartsWith("Problem with the Routers.txt file", Run(Nothing))
+        Assert.StartsWith("Problem with the Routers.txt file", Show(Nothing))
         Assert.Equal(0, CType(Form.Controls("ComboBox1"), ComboBox).Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub SetRemoteRouteAddsTheRouteThroughTheChosenRouter()
+        Show("192.0.2.1;Router A" & vbCrLf)
+        CType(Form.Controls("ComboBox1"), ComboBox).SelectedIndex = 0
+        Assert.Null(Click("Button1"))
+        Assert.Equal("10.110.210.0 255.255.255.0 192.0.2.1" & vbLf, Routers())
+        Assert.Contains(" OK!", Form.Controls("txtResults").Text)
+    End Sub
+
+    <Fact>
+    Public Sub SetAndDeleteRouteRefuseABadNetworkAndRunNothing()
+        File.WriteAllText(RouteTable, "10.110.210.256 255.255.255.0 192.0.2.1" & vbLf)
+        Show("192.0.2.1;Router A" & vbCrLf)
+        CType(Form.Controls("ComboBox1"), ComboBox).SelectedIndex = 0
+        Form.Controls("ComboBox2").Text = "10.110.210.256"
+        Assert.Equal("Please enter valid IP addresses", Click("Button1"))
+        Assert.Equal("Please enter a valid IP address", Click("Button2"))
+        Assert.Equal("", Form.Controls("txtResults").Text)
+        Assert.Equal("10.110.210.256 255.255.255.0 192.0.2.1" & vbLf, Routers())
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRouteRemovesTheRoute()
+        File.WriteAllText(RouteTable, "10.110.210.0 255.255.255.0 192.0.2.1" & vbLf)
+        Show("")
+        Assert.Null(Click("Button2"))
+        Assert.Equal("", Routers())
+        Assert.Contains(" OK!", Form.Controls("txtResults").Text)
+    End Sub
+
+    <Fact>
+    Public Sub ExecuteAsAdminReturnsAllThatTheCommandsPrinted()
+        Dim output = Form.ExecuteAsAdmin("route delete 10.110.210.0" & vbCrLf & "route add 10.110.210.0 mask 255.255.255.0 192.0.2.1" & vbCrLf)
+        Assert.Matches("^The route deletion failed: Element not found\.\r\n OK!\r\n", output)
+    End Sub
+
+    <Fact>
+    Public Sub EditRouterListOpensTheListInTheEditor()
+        ' An editor of the test's own, first on PATH, takes the place of xedit and records what it was given.
+        Dim opened = Path.Combine(Folder, "opened.txt")
+        File.WriteAllText(Path.Combine(Folder, "xedit"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & opened & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(Folder, "xedit") & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Show("")
+        Assert.StartsWith("You must restart this program", Click("btnEditRouterList"))
+        For wait = 1 To 50
+            If File.Exists(opened) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal(RouterFile & vbLf, File.ReadAllText(opened))
     End Sub
 End Class
