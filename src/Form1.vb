@@ -113,7 +113,7 @@ Public Class Form1
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         MsgBox("Wait up to 30 Seconds for Results")
-        txtResults.Text = ExecuteAsAdmin("ping 10.110.210.250" & vbCrLf)
+        txtResults.Text = ExecuteAsAdmin("ping " & My.Settings.TestAddress & vbCrLf)
     End Sub
 
     Private Sub btnEditRouterList_Click(sender As Object, e As EventArgs) Handles btnEditRouterList.Click

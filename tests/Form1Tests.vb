@@ -99,6 +99,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub TestRoutePingsTheTestAddress()
+        ' The test host does not read the exe's config file, so the setting is pointed at this machine here.
+        Dim settings = GetType(Form1).Assembly.GetType("ENE_MINI_ROUTE_Setter2.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        settings("TestAddress") = "127.0.0.1"
+        Show("")
+        Assert.Equal("Wait up to 30 Seconds for Results", Click("Button3"))
+        Assert.Equal(4, Text.RegularExpressions.Regex.Matches(Form.Controls("txtResults").Text, "from 127\.0\.0\.1").Count)
+        Assert.Contains("4 received", Form.Controls("txtResults").Text)
+    End Sub
+
+    <Fact>
     Public Sub ExecuteAsAdminReturnsAllThatTheCommandsPrinted()
         Dim output = Form.ExecuteAsAdmin("route delete 10.110.210.0" & vbCrLf & "route add 10.110.210.0 mask 255.255.255.0 192.0.2.1" & vbCrLf)
         Assert.Matches("^The route deletion failed: Element not found\.\r\n OK!\r\n", output)
