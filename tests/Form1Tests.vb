@@ -1,5 +1,3 @@
-Imports ENE_MINI_ROUTE_Setter2
-
 ' Drives Form1 through its own controls, with stubs/ first on PATH as the README runs it.
 Public Class Form1Tests
     Implements IDisposable
