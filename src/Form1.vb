@@ -79,9 +79,7 @@ Public Class Form1
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            ' This runs before the file read, so if this exe name is not found the router list is
-            ' not loaded either.
-            Dim MyFileVersionInfo = FileVersionInfo.GetVersionInfo(My.Application.Info.DirectoryPath & "\ENE-MINI-ROUTE Setter2.exe")
+            Dim MyFileVersionInfo = FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetExecutingAssembly().Location)
             lblVersion.Text = "Current File Version " & MyFileVersionInfo.FileVersion
             Using openFile = New StreamReader(System.IO.Path.Combine(appPath, "Routers.txt"))
                 While openFile.EndOfStream = False
