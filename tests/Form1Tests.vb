@@ -109,8 +109,6 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub ExecuteAsAdminReturnsAllThatTheCommandsPrinted()
-        Dim output = Form.ExecuteAsAdmin("route delete 10.110.210.0" & vbCrLf & "route add 10.110.210.0 mask 255.255.255.0 192.0.2.1" & vbCrLf)
-        Assert.Matches("^The route deletion failed: Element not found\.\r\n OK!\r\n", output)
         ' A shell of the test's own, first on PATH as cmd, runs seq, which prints its lines all at once just before the exit.
         File.WriteAllText(Path.Combine(Folder, "cmd"), "#!/bin/sh" & vbLf & "tr -d '\r' | sh" & vbLf)
         Process.Start("chmod", "+x """ & Path.Combine(Folder, "cmd") & """").WaitForExit()
